@@ -1,7 +1,7 @@
 Public Class ButtonTests
 
-    ' In a fresh working folder, a double with its run bit stands at the button's path and records
-    ' the path it was started by.
+    ' In the program's folder, a testDouble with its run bit stands at the button's path and records, in
+    ' a fresh working folder, the path it was started by.
     <Theory>
     <InlineData("Button1", "driver/Auto.mp4")>
     <InlineData("Button2", "driver/jre-7u55-windows-i586.exe")>
@@ -14,9 +14,11 @@ Public Class ButtonTests
     <InlineData("Button9", "tools/bin/n/g/g/g/Thx.png")>
     Public Sub Button_starts_its_path(button As String, target As String)
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(folder, target)))
-        File.WriteAllText(Path.Combine(folder, target), "#!/bin/sh" & vbLf & "echo ""$0"" > started.tmp && mv started.tmp started" & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(folder, target)).WaitForExit()
+        Dim testDouble As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, target)
+        Directory.CreateDirectory(folder)
+        Directory.CreateDirectory(Path.GetDirectoryName(testDouble))
+        File.WriteAllText(testDouble, "#!/bin/sh" & vbLf & "echo ""$0"" > started.tmp && mv started.tmp started" & vbLf)
+        Process.Start("chmod", "+x " & testDouble).WaitForExit()
         Dim previous As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = folder
         Try
@@ -32,7 +34,8 @@ Public Class ButtonTests
         While Not File.Exists(started) AndAlso DateTime.Now < deadline
             Threading.Thread.Sleep(50)
         End While
-        Assert.Equal(Path.Combine(folder, target), File.ReadAllText(started).Trim())
+        File.Delete(testDouble)
+        Assert.Equal(testDouble, File.ReadAllText(started).Trim())
     End Sub
 
 End Class
