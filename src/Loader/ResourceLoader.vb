@@ -39,6 +39,7 @@ Public Class ResourceLoader
                 While enumerator.MoveNext()
                     entries.Add(enumerator.Key, enumerator.Value)
                 End While
+                resources.Close()
                 If entries.Count = 0 Then
                     Return
                 End If
