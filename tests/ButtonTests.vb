@@ -1,6 +1,6 @@
 Public Class ButtonTests
 
-    ' In the program's folder, a testDouble with its run bit stands at the button's path and records, in
+    ' In the program's folder, a double with its run bit stands at the button's path and records, in
     ' a fresh working folder, the path it was started by.
     <Theory>
     <InlineData("Button1", "driver/Auto.mp4")>
