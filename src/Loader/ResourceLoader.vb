@@ -154,8 +154,8 @@ Public Class ResourceLoader
                                         Dim collection As Object = descriptor.GetValue(member)
                                         If TypeOf collection Is IList Then
                                             Dim itemIndex As Integer = 0
-                                            While itemIndex < (CType(collection, IList)).Count
-                                                Dim key As String = memberName & Chr(46) & descriptor.Name
+                                            While itemIndex < CType(collection, IList).Count
+                                                Dim key As String = memberName & "." & descriptor.Name
                                                 If itemIndex > 0 Then
                                                     key = key & itemIndex.ToString()
                                                 End If
