@@ -18,11 +18,9 @@ Public Class ResourceLoader
             End If
             Try
                 Dim targetType As Type = target.GetType()
-                Dim getter As MethodInfo = Nothing
-                Dim culture As CultureInfo
                 ' Lookup uses CurrentCulture, not CurrentUICulture, and falls back to the neutral
                 ' "<FullName>.resources" stream when the culture-specific one is absent.
-                culture = Thread.CurrentThread.CurrentCulture
+                Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
                 Dim resourceName As String = targetType.FullName + "." + culture.Name + ".resources"
                 Dim resourceStream As Stream = targetType.Assembly.GetManifestResourceStream(resourceName)
                 If resourceStream Is Nothing Then
@@ -121,7 +119,7 @@ Public Class ResourceLoader
                                 Dim properties As PropertyInfo() = targetType.GetProperties(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
                                 Dim propertyIndex As Integer = 0
                                 While propertyIndex < properties.Length
-                                    getter = properties(propertyIndex).GetGetMethod(True)
+                                    Dim getter As MethodInfo = properties(propertyIndex).GetGetMethod(True)
                                     ' The return type must equal the member's runtime type
                                     ' exactly, so a property typed as a base class is not matched.
                                     If getter IsNot Nothing AndAlso getter.ReturnType Is member.GetType() AndAlso getter.GetParameters().Length = 0 Then
